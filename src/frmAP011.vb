@@ -665,7 +665,7 @@ L1:
             If FileExists(sFullName) = False Then
                 sMsg = _T("檔案不存在", "")
             Else
-                If bmBK3.LoadPOFile(vDir, sFileName, sStoreID, sOrderNo, True) = False Then
+                If ImportOrder(vDir, sFileName, sStoreID, sOrderNo) = False Then
                     sMsg = _T("無法還原訂單資料", "")
                 End If
 
@@ -785,8 +785,8 @@ L1:
                     If vColName = "RNO" Then
                         iColName = J
                     Else
-                        If J = 0 Then
-                            UpdColValues = vTokens(0)
+                        If J = 0 Or (J = 1 And iColName = 0) Then
+                            UpdColValues = vTokens(J)
                         Else
                             UpdColValues = UpdColValues & "," & vTokens(J)
                         End If
@@ -799,6 +799,7 @@ L1:
             '20150126
             vTokens = Split(sLineItem, ",")
             For J = 0 To UBound(vTokens)
+                If J = iColName Then Continue For
                 If Len(vTokens(J)) < 1 Then
                     vTokens(J) = "NULL"
                 End If
@@ -806,8 +807,8 @@ L1:
                     vTokens(J) = Replace(vTokens(J), "#", "'")
                 End If
 
-                If J = 0 Then
-                    vColValue = vTokens(0)
+                If J = 0 Or (J = 1 And iColName = 0) Then
+                    vColValue = vTokens(J)
                 Else
                     vColValue = vColValue & "," & vTokens(J)
                 End If
@@ -875,7 +876,7 @@ L1:
         End If
         If ConnectADO(gIDMENUCNTSTR, oConn, 10) = False Then
             vMsg = IDMsg("Connect_IDMENU_Fail", "", "", "") + vbCrLf + gIDMENUCNTSTR
-            frmMsg.ShowMsg(vMsg, "", False)
+            frmSure.ShowMsg(vMsg, "", False)
             GoTo L0
         End If
         Dim sName As String
