@@ -81,17 +81,15 @@ Public Module Helpers
     ''' A mouse click (iClicks 2: a double-click) on the middle of a grid row.
     ''' </summary>
     Public Sub ClickRow(ByVal pGrid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal piRow As Integer, Optional ByVal piClicks As Integer = 1)
-        Dim iY As Integer = RowTop(pGrid, piRow) + 5
+        Dim iHeight As Integer = pGrid.GetType().GetMethod("GetRowHeight", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pGrid, Nothing)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 10, piRow * iHeight + iHeight \ 2, 0)
         For I As Integer = 1 To piClicks
-            Raise(pGrid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, I, 10, iY, 0))
-            Raise(pGrid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, I, 10, iY, 0))
-            Raise(pGrid, "OnClick", New MouseEventArgs(MouseButtons.Left, I, 10, iY, 0))
-            Raise(pGrid, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, I, 10, iY, 0))
+            e = New MouseEventArgs(MouseButtons.Left, I, e.X, e.Y, 0)
+            Raise(pGrid, "OnMouseDown", e)
+            Raise(pGrid, "OnMouseUp", e)
+            Raise(pGrid, "OnClick", e)
         Next
-        If piClicks = 2 Then
-            Raise(pGrid, "OnDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, iY, 0))
-            Raise(pGrid, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, iY, 0))
-        End If
+        If piClicks = 2 Then Raise(pGrid, "OnDoubleClick", e)
         Application.DoEvents()
     End Sub
 
@@ -99,10 +97,6 @@ Public Module Helpers
         Raise(pControl, "OnDoubleClick", EventArgs.Empty)
         Application.DoEvents()
     End Sub
-
-    Private Function RowTop(ByVal pGrid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal piRow As Integer) As Integer
-        Return 0
-    End Function
 
     Private Sub Raise(ByVal pControl As Control, ByVal psMethod As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(psMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pControl, {e})
@@ -128,7 +122,8 @@ Public Module Helpers
     End Function
 
     Public Sub Exec(ByVal psSQL As String, Optional ByVal pFC As FitsConnection = Nothing)
-        If(pFC, goFC).Execute(psSQL, 0)
+        Dim oFC As FitsConnection = If(pFC, goFC)
+        oFC.Execute(psSQL, 0)
     End Sub
 
     Public Function GridText(ByVal pGrid As C1.Win.C1FlexGrid.Classic.C1FlexGridClassic) As String

@@ -30,7 +30,7 @@ Public Class JobTests
         WithForm(
             Sub(frm)
                 Dim sTabs As New List(Of String)
-                For Each oPage As TabPage In frm.TabPage.TabPages
+                For Each oPage As TabPage In DirectCast(frm.TabPage, TabControl).TabPages
                     sTabs.Add(oPage.Text)
                 Next
                 Assert.Equal("交易資料DD檔;還原電子發票InvD檔;還原訂單檔;系統復原", Join(sTabs.ToArray(), ";"))
@@ -85,7 +85,7 @@ Public Class JobTests
                     Assert.Equal("DD20131216.TXT=轉入OK;DDCD0001.TXT=轉入OK", Sorted(GridText(frm.fgList)))
                     Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
                     Assert.Equal("P001|2013-12-16;P999|2013-12-17", Rows("SELECT OrderPID || '|' || OPDate FROM ORDERH ORDER BY 1"))
-                    Assert.Equal("P001|1|咖啡;P001|2|-;P999|1|kept", Rows("SELECT OrderPID || '|' || ItemNo || '|' || coalesce(ItemName, '-') FROM ORDERI ORDER BY 1, 2"))
+                    Assert.Equal("P001|1|咖啡;P001|2|-;P999|1|kept", Rows("SELECT OrderPID || '|' || ItemNo || '|' || coalesce(ItemName, '-') FROM ORDERI ORDER BY OrderPID, ItemNo"))
                 Next
                 Assert.Empty(Messages)
             End Sub, Sub() SetBakPath(sDir))
@@ -182,7 +182,7 @@ Public Class JobTests
                 Click(frm.cmdLoadPOfiles)
                 Assert.Equal("PO1001_S01.TXT=轉入OK", GridText(frm.fgList2))
                 Assert.Equal("1001|S01;1002|S02", Rows("SELECT OrderNo || '|' || StoreID FROM PO_H ORDER BY 1"))
-                Assert.Equal("1001|牛奶;1001|麵包", Rows("SELECT OrderNo || '|' || ItemName FROM PO_I ORDER BY 2 DESC"))
+                Assert.Equal("1001|牛奶;1001|麵包", Rows("SELECT OrderNo || '|' || ItemName FROM PO_I ORDER BY RNo"))
                 Assert.Empty(Messages)
             End Sub, Sub() SetBakPath(sDir))
     End Sub
