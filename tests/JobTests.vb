@@ -47,6 +47,20 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Start_ASecondCopyEndsAtOnce()
+        Dim oInfo As New ProcessStartInfo(Path.Combine(App.Path, "AP011"), "AP011.exe") With {.WorkingDirectory = App.Path, .UseShellExecute = False}
+        Dim oFirst As Process = Process.Start(oInfo)
+        Try
+            Threading.Thread.Sleep(3000)
+            Dim oSecond As Process = Process.Start(oInfo)
+            Assert.True(oSecond.WaitForExit(5000))
+            Assert.False(oFirst.HasExited)
+        Finally
+            oFirst.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChooseFolder_ListsEachTabsFilesAndMarksTheRestoreFiles()
         Dim sDir As String = DDDir()
         WriteFile(sDir, "PO1001_S01.TXT", "x")
