@@ -153,6 +153,12 @@ Public Class JobTests
                 Assert.Equal("", frm.fgList.get_TextMatrix(3 - iRow, 1))
                 Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
                 Assert.Equal("", Rows("SELECT OrderPID FROM ORDERH"))
+                ' 執行轉檔 with 只載入選取檔案 loads the clicked (selected) row alone too.
+                Exec("DELETE FROM CUST")
+                frm.chkSelectFile.Checked = True
+                Click(frm.cmdLoadDDfiles)
+                Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
+                Assert.Equal("", Rows("SELECT OrderPID FROM ORDERH"))
             End Sub, Sub() SetBakPath(sDir))
     End Sub
 
