@@ -4,12 +4,10 @@
 ''' </summary>
 Public Class FitsConnection
     Private mConn As ADODB.Connection
-    Private msName As String
     Public SQL As String = ""
 
     Public Sub New(ByVal pConn As ADODB.Connection, ByVal psName As String)
         mConn = pConn
-        msName = psName
     End Sub
 
     ''' <summary>

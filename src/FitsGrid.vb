@@ -84,16 +84,7 @@ Public Class FitsGrid
 
     Public WriteOnly Property SelectionMode() As C1.Win.C1FlexGrid.Classic.SelModeSettings
         Set(ByVal value As C1.Win.C1FlexGrid.Classic.SelModeSettings)
-            Select Case value
-                Case C1.Win.C1FlexGrid.Classic.SelModeSettings.flexSelectionListBox
-                    mGrid.SelectionMode = SelectionModeEnum.ListBox
-                Case C1.Win.C1FlexGrid.Classic.SelModeSettings.flexSelectionByRow
-                    mGrid.SelectionMode = SelectionModeEnum.Row
-                Case C1.Win.C1FlexGrid.Classic.SelModeSettings.flexSelectionByColumn
-                    mGrid.SelectionMode = SelectionModeEnum.Column
-                Case Else
-                    mGrid.SelectionMode = SelectionModeEnum.Default
-            End Select
+            DirectCast(mGrid, C1.Win.C1FlexGrid.Classic.C1FlexGridClassic).SelectionMode = value
         End Set
     End Property
 
