@@ -78,10 +78,11 @@ L1:
 
     ''' <summary>
     ''' 新增一筆: psCols 為欄位名稱, psLine 為一行以逗號分隔的 SQL 常數
-    ''' ('文字' 去引號, #日期# 去 #, 空白或 NULL 為 NULL), 以參數代入
+    ''' ('文字' 去引號, #日期# 去 #, 空白或 NULL 為 NULL), 以參數代入;
+    ''' '...' 內的逗號屬於該值: 只在其後引號數為偶數的逗號分開
     ''' </summary>
     Public Sub InsertText(ByVal psTable As String, ByVal psCols As String, ByVal psLine As String)
-        Dim sTokens() As String = Split(psLine, ",")
+        Dim sTokens() As String = Text.RegularExpressions.Regex.Split(psLine, ",(?=(?:[^']*'[^']*')*[^']*$)")
         Dim vValues(UBound(sTokens)) As Object
         For I As Integer = 0 To UBound(sTokens)
             If sTokens(I) = "" Or UCase(sTokens(I)) = "NULL" Then
