@@ -78,17 +78,25 @@ Public Module Helpers
     End Sub
 
     ''' <summary>
-    ''' A mouse click (iClicks 2: a double-click) on the middle of a grid row.
+    ''' A mouse click (iClicks 2: a double-click) on the middle of a grid row; pbCtrl holds Ctrl
+    ''' down meanwhile (in Mono's keyboard state, which Control.ModifierKeys reads).
     ''' </summary>
-    Public Sub ClickRow(ByVal pGrid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal piRow As Integer, Optional ByVal piClicks As Integer = 1)
+    Public Sub ClickRow(ByVal pGrid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal piRow As Integer, Optional ByVal piClicks As Integer = 1, Optional ByVal pbCtrl As Boolean = False)
         Dim iHeight As Integer = pGrid.GetType().GetMethod("GetRowHeight", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pGrid, Nothing)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 10, piRow * iHeight + iHeight \ 2, 0)
-        For I As Integer = 1 To piClicks
-            e = New MouseEventArgs(MouseButtons.Left, I, e.X, e.Y, 0)
-            Raise(pGrid, "OnMouseDown", e)
-            Raise(pGrid, "OnMouseUp", e)
-            Raise(pGrid, "OnClick", e)
-        Next
+        Dim oKeyboard As Object = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim bKeys() As Byte = oKeyboard.GetType().GetField("key_state_table", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oKeyboard)
+        bKeys(Keys.ControlKey) = IIf(pbCtrl, &H80, 0)
+        Try
+            For I As Integer = 1 To piClicks
+                e = New MouseEventArgs(MouseButtons.Left, I, e.X, e.Y, 0)
+                Raise(pGrid, "OnMouseDown", e)
+                Raise(pGrid, "OnMouseUp", e)
+                Raise(pGrid, "OnClick", e)
+            Next
+        Finally
+            bKeys(Keys.ControlKey) = 0
+        End Try
         If piClicks = 2 Then Raise(pGrid, "OnDoubleClick", e)
         Application.DoEvents()
     End Sub

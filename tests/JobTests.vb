@@ -7,7 +7,7 @@ Public Class JobTests
         Dim sDir As String = NewDir()
         WriteFile(sDir, "DDCD0001.TXT", "CustNo,CustName", "'C001','王小明'", "'C002','O''Brien'")
         WriteFile(sDir, "DD20131216.TXT", "TABLECSV,ORDERH", "OrderPID,OPDate", "'P001',#2013/12/16#",
-                  "TABLECSV,ORDERI", "OrderPID,ItemNo,ItemName", "'P001',1,'咖啡'", "'P001',2,", "TABLECSV,DELETE")
+                  "TABLECSV,ORDERI", "OrderPID,ItemNo,ItemName", "'P001',1,'咖啡, 大杯'", "'P001',2,", "TABLECSV,DELETE")
         WriteFile(sDir, "DDMENU.TXT", "x")
         WriteFile(sDir, "InvD20131216.TXT", "TABLECSV,INVD", "InvNo,InvDate", "'AB001',#2013/12/16#", "TABLECSV,DELETE")
         Return sDir
@@ -15,7 +15,7 @@ Public Class JobTests
 
     Private Shared Sub SetBakPath(ByVal psDir As String)
         Exec("DELETE FROM xxPARAM")
-        If psDir <> "" Then Exec("INSERT INTO xxPARAM (ParamID, ParamValue) VALUES ('BakPath', '" & psDir & "')")
+        If psDir <> "" Then goFC.ExecuteParams("INSERT INTO xxPARAM (ParamID, ParamValue) VALUES ('BakPath', ?)", psDir)
     End Sub
 
     Private Shared Function Sorted(ByVal psList As String) As String
@@ -99,7 +99,7 @@ Public Class JobTests
                     Assert.Equal("DD20131216.TXT=轉入OK;DDCD0001.TXT=轉入OK", Sorted(GridText(frm.fgList)))
                     Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
                     Assert.Equal("P001|2013-12-16;P999|2013-12-17", Rows("SELECT OrderPID || '|' || OPDate FROM ORDERH ORDER BY 1"))
-                    Assert.Equal("P001|1|咖啡;P001|2|-;P999|1|kept", Rows("SELECT OrderPID || '|' || ItemNo || '|' || coalesce(ItemName, '-') FROM ORDERI ORDER BY OrderPID, ItemNo"))
+                    Assert.Equal("P001|1|咖啡, 大杯;P001|2|-;P999|1|kept", Rows("SELECT OrderPID || '|' || ItemNo || '|' || coalesce(ItemName, '-') FROM ORDERI ORDER BY OrderPID, ItemNo"))
                 Next
                 Assert.Empty(Messages)
             End Sub, Sub() SetBakPath(sDir))
@@ -153,12 +153,18 @@ Public Class JobTests
                 Assert.Equal("", frm.fgList.get_TextMatrix(3 - iRow, 1))
                 Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
                 Assert.Equal("", Rows("SELECT OrderPID FROM ORDERH"))
-                ' 執行轉檔 with 只載入選取檔案 loads the clicked (selected) row alone too.
+                ' 執行轉檔 with 只載入選取檔案: a plain click selects its row alone, Ctrl+click adds a row.
                 Exec("DELETE FROM CUST")
                 frm.chkSelectFile.Checked = True
+                ClickRow(frm.fgList, 3 - iRow)
+                ClickRow(frm.fgList, iRow)
                 Click(frm.cmdLoadDDfiles)
                 Assert.Equal("C001|王小明;C002|O'Brien", Rows("SELECT CustNo || '|' || CustName FROM CUST ORDER BY 1"))
                 Assert.Equal("", Rows("SELECT OrderPID FROM ORDERH"))
+                ClickRow(frm.fgList, 3 - iRow, pbCtrl:=True)
+                Click(frm.cmdLoadDDfiles)
+                Assert.Equal("轉入OK;轉入OK", frm.fgList.get_TextMatrix(1, 1) & ";" & frm.fgList.get_TextMatrix(2, 1))
+                Assert.Equal("P001", Rows("SELECT OrderPID FROM ORDERH"))
             End Sub, Sub() SetBakPath(sDir))
     End Sub
 
@@ -179,6 +185,7 @@ Public Class JobTests
                 frm.chkSelectFile1.Checked = True
                 Exec("DELETE FROM INVD")
                 Dim iRow As Integer = IIf(frm.fgList1.get_TextMatrix(1, 0) = "InvDbad.TXT", 1, 2)
+                ClickRow(frm.fgList1, 3 - iRow)
                 ClickRow(frm.fgList1, iRow)
                 Messages.Clear()
                 Click(frm.cmdLoadInvD)
@@ -212,7 +219,7 @@ Public Class JobTests
         Dim sDir As String = NewDir()
         Dim sINI As String = App.Path & "\..\DAT\IDPARAM.INI"
         Dim sIniText As String = File.ReadAllText(sINI)
-        WriteFile(sDir, "TBLAREA.TXT", "ID,Name", "'A1','一樓'", "'A2','O''Brien'")
+        WriteFile(sDir, "TBLAREA.TXT", "ID,Name", "'A1','一樓'", "'A2','O''Brien, Jr'")
         WriteFile(sDir, "MENUITEM.TXT", "ID,Name,CtrlFlag", "'M1','咖啡',", "'M2','茶','X'")
         WriteFile(sDir, "xxPARAM.TXT", "ParamID,ParamName,ParamValue,Remark", "'BakPath','備份目錄','D:\BAK',''", "'bakpath','備份目錄','E:\BAK',''", "'Other','其他','1',")
         File.WriteAllText(Path.Combine(sDir, "BKINI.TXT"), sIniText & "# restored" & vbLf)
@@ -244,7 +251,7 @@ Public Class JobTests
                     Assert.Single(Messages)
                     Assert.Equal("OK|載入筆數:2", frm.fg3.get_TextMatrix(1, 2) & "|" & frm.fg3.get_TextMatrix(1, 3))
                     Assert.Equal("->|檔案不存在", frm.fg3.get_TextMatrix(2, 2) & "|" & frm.fg3.get_TextMatrix(2, 3))
-                    Assert.Equal("A1|一樓;A2|O'Brien", Rows("SELECT ID || '|' || Name FROM TBLAREA ORDER BY 1"))
+                    Assert.Equal("A1|一樓;A2|O'Brien, Jr", Rows("SELECT ID || '|' || Name FROM TBLAREA ORDER BY 1"))
                     Assert.Equal("M1||;M2||X", Rows("SELECT ID || '||' || CtrlFlag FROM MENUITEM ORDER BY 1"))
                     Assert.Equal("Other|1;bakpath|E:\BAK", Rows("SELECT ParamID || '|' || ParamValue FROM xxPARAM ORDER BY 1"))
                     Assert.Equal("OK", frm.fg3.get_TextMatrix(14, 2))

@@ -469,7 +469,8 @@ Namespace C1.Win.C1FlexGrid
                 Dim r As Integer = RowAt(e.Y)
                 If r >= mRows.Fixed Then
                     mRow = r
-                    If mSelectionMode = SelectionModeEnum.ListBox Then
+                    ' ListBox mode: Ctrl+click adds or removes the row; a plain click selects it alone.
+                    If mSelectionMode = SelectionModeEnum.ListBox AndAlso (ModifierKeys And Keys.Control) = Keys.Control Then
                         If e.Clicks = 1 Then mRows.List(r).Selected = Not mRows.List(r).Selected
                     Else
                         For Each o As Row In mRows.List
