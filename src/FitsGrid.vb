@@ -10,10 +10,7 @@ Public Class FitsGrid
         mGrid = pGrid
     End Sub
 
-    Public Property Cols() As Integer
-        Get
-            Return mGrid.Cols.Count
-        End Get
+    Public WriteOnly Property Cols() As Integer
         Set(ByVal value As Integer)
             mGrid.Cols.Count = value
         End Set
@@ -55,28 +52,19 @@ Public Class FitsGrid
         End Set
     End Property
 
-    Public Property ColAlign(ByVal piCol As Integer) As TextAlignEnum
-        Get
-            Return mGrid.Cols(piCol).TextAlign
-        End Get
+    Public WriteOnly Property ColAlign(ByVal piCol As Integer) As TextAlignEnum
         Set(ByVal value As TextAlignEnum)
             mGrid.Cols(piCol).TextAlign = value
         End Set
     End Property
 
-    Public Property FixedColAlign(ByVal piCol As Integer) As TextAlignEnum
-        Get
-            Return mGrid.Cols(piCol).TextAlignFixed
-        End Get
+    Public WriteOnly Property FixedColAlign(ByVal piCol As Integer) As TextAlignEnum
         Set(ByVal value As TextAlignEnum)
             mGrid.Cols(piCol).TextAlignFixed = value
         End Set
     End Property
 
-    Public Property ColWidth(ByVal piCol As Integer) As Integer
-        Get
-            Return mGrid.Cols(piCol).Width
-        End Get
+    Public WriteOnly Property ColWidth(ByVal piCol As Integer) As Integer
         Set(ByVal value As Integer)
             mGrid.Cols(piCol).Width = value
         End Set

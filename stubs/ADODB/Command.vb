@@ -7,19 +7,14 @@ Namespace ADODB
         Public Property ActiveConnection As Connection
         Public Property CommandText As String = ""
 
-        Public Function Execute(ByRef RecordsAffected As Object, ByRef Parameters As Object,
-                                Optional Options As Integer = -1) As Recordset
+        Public Function Execute(ByRef RecordsAffected As Object, ByRef Parameters As Object) As Recordset
             If ActiveConnection Is Nothing Then
                 Throw New InvalidOperationException("Command has no ActiveConnection.")
             End If
             Dim values As New List(Of Object)
-            If TypeOf Parameters Is Array Then
-                For Each v As Object In DirectCast(Parameters, Array)
-                    values.Add(v)
-                Next
-            ElseIf Parameters IsNot Nothing AndAlso Not TypeOf Parameters Is System.Reflection.Missing Then
-                values.Add(Parameters)
-            End If
+            For Each v As Object In DirectCast(Parameters, Array)
+                values.Add(v)
+            Next
 
             Using cmd As New NpgsqlCommand(Rewrite(CommandText), ActiveConnection.Npgsql())
                 For i As Integer = 0 To values.Count - 1

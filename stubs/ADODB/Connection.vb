@@ -13,12 +13,8 @@ Namespace ADODB
         ' Seconds to wait while opening; passed to Npgsql's Timeout.
         Public Property ConnectionTimeout As Integer = 15
 
-        Public Sub Open(Optional ConnectionString As String = "", Optional UserID As String = "",
-                        Optional Password As String = "", Optional Options As Integer = -1)
-            Close()
+        Public Sub Open(Optional ConnectionString As String = "")
             Dim b As New NpgsqlConnectionStringBuilder(ConnectionString)
-            If UserID <> "" Then b.Username = UserID
-            If Password <> "" Then b.Password = Password
             b.Timeout = ConnectionTimeout
             Dim c As New NpgsqlConnection(b.ConnectionString)
             Try
@@ -39,19 +35,11 @@ Namespace ADODB
             End Get
         End Property
 
-        Public Function Execute(CommandText As String, ByRef RecordsAffected As Object,
-                                Optional Options As Integer = -1) As Recordset
+        Public Function Execute(CommandText As String, ByRef RecordsAffected As Object) As Recordset
             Using cmd As New NpgsqlCommand(CommandText, Npgsql())
                 Return Recordset.FromCommand(cmd, RecordsAffected)
             End Using
         End Function
-
-        Public Sub Close()
-            If _conn IsNot Nothing Then
-                _conn.Dispose()
-                _conn = Nothing
-            End If
-        End Sub
 
         ' The open Npgsql connection, for Command.
         Friend Function Npgsql() As NpgsqlConnection

@@ -48,16 +48,6 @@ Namespace ADODB
             End Get
         End Property
 
-        Public Sub MoveNext()
-            If EOF Then Throw New InvalidOperationException("The Recordset is at EOF.")
-            _pos += 1
-        End Sub
-
-        Public Sub Close()
-            _rows.Clear()
-            _pos = 0
-        End Sub
-
         Friend ReadOnly Property Names As List(Of String)
             Get
                 Return _names
@@ -77,21 +67,16 @@ Namespace ADODB
             _rs = rs
         End Sub
 
-        ' By column name (case-insensitive) or by 0-based index.
+        ' By column name (case-insensitive).
         Default Public ReadOnly Property Item(Index As Object) As Field
             Get
-                If TypeOf Index Is String Then
-                    Dim names As List(Of String) = _rs.Names
-                    For i As Integer = 0 To names.Count - 1
-                        If String.Equals(names(i), CStr(Index), StringComparison.OrdinalIgnoreCase) Then
-                            Return New Field(_rs, i, names(i))
-                        End If
-                    Next
-                    Throw New IndexOutOfRangeException("No field named " & CStr(Index) & ".")
-                End If
-                Dim n As Integer = CInt(Index)
-                If n < 0 OrElse n >= _rs.Names.Count Then Throw New IndexOutOfRangeException("No field " & n & ".")
-                Return New Field(_rs, n, _rs.Names(n))
+                Dim names As List(Of String) = _rs.Names
+                For i As Integer = 0 To names.Count - 1
+                    If String.Equals(names(i), CStr(Index), StringComparison.OrdinalIgnoreCase) Then
+                        Return New Field(_rs, i)
+                    End If
+                Next
+                Throw New IndexOutOfRangeException("No field named " & CStr(Index) & ".")
             End Get
         End Property
     End Class
@@ -100,13 +85,10 @@ Namespace ADODB
         Private ReadOnly _rs As Recordset
         Private ReadOnly _index As Integer
 
-        Friend Sub New(rs As Recordset, index As Integer, name As String)
+        Friend Sub New(rs As Recordset, index As Integer)
             _rs = rs
             _index = index
-            Me.Name = name
         End Sub
-
-        Public ReadOnly Property Name As String
 
         ' The current record's value; DBNull.Value for SQL NULL.
         Public ReadOnly Property Value As Object

@@ -4,21 +4,11 @@
 Namespace C1.Win.C1Command
 
     Public Enum TabStyleEnum
-        [Default]
-        Classic
         Office2007
-        Office2010
     End Enum
 
     Public Enum VisualStyle
-        Custom
-        System
-        Office2007Blue
-        Office2007Silver
-        Office2007Black
         Office2010Blue
-        Office2010Silver
-        Office2010Black
     End Enum
 
     Public Class C1DockingTab
@@ -54,25 +44,6 @@ Namespace C1.Win.C1Command
             Dim p As C1DockingTabPage = TryCast(e.Control, C1DockingTabPage)
             If p IsNot Nothing AndAlso Not mPages.Contains(p) Then mPages.Add(p)
         End Sub
-
-        Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
-            MyBase.OnControlRemoved(e)
-            Dim p As C1DockingTabPage = TryCast(e.Control, C1DockingTabPage)
-            If p IsNot Nothing AndAlso p.TabVisible Then mPages.Remove(p)
-        End Sub
-
-        Friend Sub ShowPage(page As C1DockingTabPage, show As Boolean)
-            If Not show Then
-                MyBase.TabPages.Remove(page)
-            ElseIf Not MyBase.TabPages.Contains(page) Then
-                Dim at As Integer = 0
-                For Each p As C1DockingTabPage In mPages
-                    If p Is page Then Exit For
-                    If p.TabVisible Then at += 1
-                Next
-                MyBase.TabPages.Insert(at, page)
-            End If
-        End Sub
     End Class
 
     Public Class C1DockingTabPageCollection
@@ -87,31 +58,17 @@ Namespace C1.Win.C1Command
                 Return mList(index)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mList.Count
-            End Get
-        End Property
     End Class
 
     Public Class C1DockingTabPage
         Inherits TabPage
 
-        Private mTabVisible As Boolean = True
-        Private mOwner As C1DockingTab
-
         Public Property CaptionText As String
 
-        Public Property TabVisible As Boolean
-            Get
-                Return mTabVisible
-            End Get
+        ' False takes the tab off the strip; the page stays in C1DockingTab.TabPages.
+        Public WriteOnly Property TabVisible As Boolean
             Set(value As Boolean)
-                If value = mTabVisible Then Return
-                If TypeOf Parent Is C1DockingTab Then mOwner = DirectCast(Parent, C1DockingTab)
-                mTabVisible = value
-                If mOwner IsNot Nothing Then mOwner.ShowPage(Me, value)
+                If Not value AndAlso TypeOf Parent Is TabControl Then DirectCast(Parent, TabControl).TabPages.Remove(Me)
             End Set
         End Property
     End Class

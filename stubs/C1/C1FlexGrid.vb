@@ -3,40 +3,20 @@
 
 Namespace C1.Win.C1FlexGrid
 
+    ' Horizontal (Left, Center, Right, General) * 3 + vertical (Top, Center, Bottom): AlignFlags.
     Public Enum TextAlignEnum
-        LeftTop
-        LeftCenter
-        LeftBottom
-        CenterTop
-        CenterCenter
-        CenterBottom
-        RightTop
-        RightCenter
-        RightBottom
-        GeneralTop
-        GeneralCenter
-        GeneralBottom
+        LeftCenter = 1
+        CenterCenter = 4
+        GeneralCenter = 10
     End Enum
 
     Public Enum VisualStyle
-        Custom
-        System
-        Office2007Blue
-        Office2007Silver
-        Office2007Black
         Office2010Blue
-        Office2010Silver
-        Office2010Black
     End Enum
 
     Public Enum SelectionModeEnum
         [Default]
-        Cell
-        CellRange
-        Column
-        ColumnRange
         Row
-        RowRange
         ListBox
     End Enum
 
@@ -128,15 +108,10 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public Property Fixed As Integer
+        Public ReadOnly Property Fixed As Integer
             Get
                 Return mFixed
             End Get
-            Set(value As Integer)
-                If value < 0 Then Throw New ArgumentOutOfRangeException("Fixed")
-                mFixed = value
-                If Count < value Then Count = value Else mGrid.LayoutChanged()
-            End Set
         End Property
 
         Default Public ReadOnly Property Item(index As Integer) As Row
@@ -267,20 +242,14 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public Property ExtendLastCol As Boolean
-            Get
-                Return mExtendLastCol
-            End Get
+        Public WriteOnly Property ExtendLastCol As Boolean
             Set(value As Boolean)
                 mExtendLastCol = value
                 Invalidate()
             End Set
         End Property
 
-        Public Property SelectionMode As SelectionModeEnum
-            Get
-                Return mSelectionMode
-            End Get
+        Public WriteOnly Property SelectionMode As SelectionModeEnum
             Set(value As SelectionModeEnum)
                 mSelectionMode = value
                 Invalidate()
@@ -357,11 +326,6 @@ Namespace C1.Win.C1FlexGrid
 
         Protected Overrides Sub OnResize(e As EventArgs)
             MyBase.OnResize(e)
-            LayoutChanged()
-        End Sub
-
-        Protected Overrides Sub OnFontChanged(e As EventArgs)
-            MyBase.OnFontChanged(e)
             LayoutChanged()
         End Sub
 
@@ -490,16 +454,6 @@ Namespace C1.Win.C1FlexGrid
                 Dim maxTop As Integer = mVScroll.Maximum - mVScroll.LargeChange + 1
                 mVScroll.Value = Math.Max(0, Math.Min(maxTop, mTop - Math.Sign(e.Delta) * 3))
             End If
-        End Sub
-
-        Protected Overrides Sub OnGotFocus(e As EventArgs)
-            MyBase.OnGotFocus(e)
-            Invalidate()
-        End Sub
-
-        Protected Overrides Sub OnLostFocus(e As EventArgs)
-            MyBase.OnLostFocus(e)
-            Invalidate()
         End Sub
     End Class
 

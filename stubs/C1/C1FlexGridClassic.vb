@@ -4,23 +4,14 @@
 Namespace C1.Win.C1FlexGrid.Classic
 
     Public Enum SelModeSettings
-        flexSelectionFree
         flexSelectionByRow
-        flexSelectionByColumn
         flexSelectionListBox
     End Enum
 
+    ' The same numbers as TextAlignEnum's.
     Public Enum AlignmentSettings
-        flexAlignLeftTop
-        flexAlignLeftCenter
-        flexAlignLeftBottom
-        flexAlignCenterTop
-        flexAlignCenterCenter
-        flexAlignCenterBottom
-        flexAlignRightTop
-        flexAlignRightCenter
-        flexAlignRightBottom
-        flexAlignGeneral
+        flexAlignLeftCenter = 1
+        flexAlignCenterCenter = 4
     End Enum
 
     Public Class C1FlexGridClassic
@@ -55,19 +46,13 @@ Namespace C1.Win.C1FlexGrid.Classic
             End Set
         End Property
 
-        Public Property FixedRows As Integer
+        Public ReadOnly Property FixedRows As Integer
             Get
                 Return MyBase.Rows.Fixed
             End Get
-            Set(value As Integer)
-                MyBase.Rows.Fixed = value
-            End Set
         End Property
 
-        Public Property FixedCols As Integer
-            Get
-                Return MyBase.Cols.Fixed
-            End Get
+        Public WriteOnly Property FixedCols As Integer
             Set(value As Integer)
                 MyBase.Cols.Fixed = value
             End Set
@@ -81,35 +66,17 @@ Namespace C1.Win.C1FlexGrid.Classic
             Item(row, col) = value
         End Sub
 
-        Public Property ColAlignment(col As Integer) As AlignmentSettings
-            Get
-                Dim a As Integer = CInt(MyBase.Cols(col).TextAlign)
-                Return CType(Math.Min(a, CInt(AlignmentSettings.flexAlignGeneral)), AlignmentSettings)
-            End Get
+        Public WriteOnly Property ColAlignment(col As Integer) As AlignmentSettings
             Set(value As AlignmentSettings)
-                If value = AlignmentSettings.flexAlignGeneral Then
-                    MyBase.Cols(col).TextAlign = TextAlignEnum.GeneralCenter
-                Else
-                    MyBase.Cols(col).TextAlign = CType(CInt(value), TextAlignEnum)
-                End If
+                MyBase.Cols(col).TextAlign = CType(CInt(value), TextAlignEnum)
             End Set
         End Property
 
-        Public Shadows Property SelectionMode As SelModeSettings
-            Get
-                Select Case MyBase.SelectionMode
-                    Case SelectionModeEnum.Row : Return SelModeSettings.flexSelectionByRow
-                    Case SelectionModeEnum.Column : Return SelModeSettings.flexSelectionByColumn
-                    Case SelectionModeEnum.ListBox : Return SelModeSettings.flexSelectionListBox
-                    Case Else : Return SelModeSettings.flexSelectionFree
-                End Select
-            End Get
+        Public Shadows WriteOnly Property SelectionMode As SelModeSettings
             Set(value As SelModeSettings)
                 Select Case value
                     Case SelModeSettings.flexSelectionByRow : MyBase.SelectionMode = SelectionModeEnum.Row
-                    Case SelModeSettings.flexSelectionByColumn : MyBase.SelectionMode = SelectionModeEnum.Column
                     Case SelModeSettings.flexSelectionListBox : MyBase.SelectionMode = SelectionModeEnum.ListBox
-                    Case Else : MyBase.SelectionMode = SelectionModeEnum.Default
                 End Select
             End Set
         End Property
@@ -117,10 +84,6 @@ Namespace C1.Win.C1FlexGrid.Classic
         Public Function IsSelected(row As Integer) As Boolean
             Return MyBase.Rows(row).Selected
         End Function
-
-        Public Shadows Sub AddItem(item As String)
-            MyBase.AddItem(item)
-        End Sub
 
         Public Shadows Sub AutoSize(col1 As Integer, col2 As Integer)
             AutoSizeCols(col1, col2, 8)
@@ -136,20 +99,14 @@ Namespace C1.Win.C1FlexGrid.Classic
         Public Property TreeColor As Color = Color.DarkGray
         Public Property VisualStyle As Global.C1.Win.C1FlexGrid.VisualStyle
 
-        Public Property GridColorFixed As Color
-            Get
-                Return mGridColorFixed
-            End Get
+        Public WriteOnly Property GridColorFixed As Color
             Set(value As Color)
                 mGridColorFixed = value
                 Invalidate()
             End Set
         End Property
 
-        Public Property RowHeightMin As Integer
-            Get
-                Return mRowHeightMin
-            End Get
+        Public WriteOnly Property RowHeightMin As Integer
             Set(value As Integer)
                 mRowHeightMin = value
                 LayoutChanged()

@@ -1,13 +1,11 @@
 ' Stand-in for ComponentOne's C1SizerLight component, written for AP011 from its callers.
-' It is not the real ComponentOne component: it only keeps its settings and never resizes anything.
+' It is not the real ComponentOne component: it keeps its settings and never resizes anything.
 
 Namespace C1.Win.C1Sizer
 
     Public Class C1SizerLight
         Inherits Component
         Implements ISupportInitialize
-
-        Private ReadOnly mAutoResize As New Dictionary(Of Form, Boolean)
 
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
@@ -17,7 +15,6 @@ Namespace C1.Win.C1Sizer
         Public Property ResizeFonts As Boolean = True
 
         Public Sub SetAutoResize(form As Form, value As Boolean)
-            mAutoResize(form) = value
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
