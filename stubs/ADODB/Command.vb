@@ -11,15 +11,9 @@ Namespace ADODB
             If ActiveConnection Is Nothing Then
                 Throw New InvalidOperationException("Command has no ActiveConnection.")
             End If
-            Dim values As New List(Of Object)
-            For Each v As Object In DirectCast(Parameters, Array)
-                values.Add(v)
-            Next
-
             Using cmd As New NpgsqlCommand(Rewrite(CommandText), ActiveConnection.Npgsql())
-                For i As Integer = 0 To values.Count - 1
-                    Dim p As New NpgsqlParameter("p" & (i + 1), NpgsqlDbType.Unknown)
-                    Dim v As Object = values(i)
+                For Each v As Object In DirectCast(Parameters, Array)
+                    Dim p As New NpgsqlParameter("p" & (cmd.Parameters.Count + 1), NpgsqlDbType.Unknown)
                     If v Is Nothing OrElse TypeOf v Is DBNull Then p.Value = DBNull.Value Else p.Value = CStr(v)
                     cmd.Parameters.Add(p)
                 Next
