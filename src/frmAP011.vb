@@ -603,6 +603,7 @@ L1:
                 sMsg = ""
                 If FileExists(sPCFile) = False Then
                     sMsg = _T("檔案不存在", "")
+                    fgList.set_TextMatrix(iRow, 1, sMsg)
                     GoTo L0
                 End If
 
@@ -952,6 +953,7 @@ L1:
 
 L0:
         On Error Resume Next
+        oConn.Close()
         vSQL = "Update MenuItem Set CtrlFlag = '' Where CtrlFlag is NULL "
         goFC.Execute(vSQL, 0)
         Exit Sub
@@ -1013,6 +1015,7 @@ L1:
 
 L0:
         On Error Resume Next
+        fileLineReader.Close()
         Return bReturn
 L1:
         ErrorProc("LoadxxParam")

@@ -26,6 +26,10 @@ Namespace ADODB
             _conn = c
         End Sub
 
+        Public Sub Close()
+            _conn.Close()
+        End Sub
+
         Public ReadOnly Property State As Integer
             Get
                 If _conn IsNot Nothing AndAlso _conn.State = System.Data.ConnectionState.Open Then
