@@ -81,7 +81,6 @@ L1:
     End Sub
     Private Sub lblDate_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblDate.DoubleClick
         On Error GoTo L1
-        Dim sFileName As String = ""
         Dim sMsg As String = ""
         If FileExists(gLOGFile) Then
             OpenTxtFile(gLOGFile)
@@ -99,7 +98,6 @@ L1:
 
     Private Sub lblMode_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMode.DoubleClick
         On Error GoTo L1
-        Dim sFileName As String = ""
         Dim sMsg As String = ""
         If FileExists(gERRFile) Then
             OpenTxtFile(gERRFile)
@@ -139,9 +137,7 @@ L1:
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim vDate As String
-        vDate = Format(Now, "HH:mm:ss")
-        lblMode.Text = vDate
+        lblMode.Text = Format(Now, "HH:mm:ss")
     End Sub
 
     Private Sub cmdViewLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -163,8 +159,6 @@ L1:
         Dim vFileFullname As String
         Dim vFilename As String
         Dim vCreateTime
-
-        Dim vFileInfo As Microsoft.VisualBasic.FileIO.FileSystem
 
         vFilePath = Application.StartupPath
         vFileFullname = System.Reflection.Assembly.GetExecutingAssembly.Location
@@ -196,10 +190,6 @@ L1:
     End Sub
     Private Sub cmdSelectFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectDir.Click, cmdSelectDir2.Click, cmdSelectDir3.Click
         On Error GoTo L1
-        Dim sFilterIndex As Integer
-        Dim sMsg As String = ""
-        Dim sTitle As String = ""
-        Dim bOK As Boolean
         Dim vButton As Button
         vButton = TryCast(sender, Button)
         If FolderBrowserDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
@@ -231,8 +221,6 @@ L1:
         '20130423
         On Error GoTo L2
         Dim oFileInfo As System.IO.FileInfo
-        Dim sMsg As String = ""
-        Dim sTitle As String = ""
         If pGrid Is Nothing Then Exit Sub
         Dim oFG As New FitsGrid(pGrid)
         oFG.Rows = oFG.FixedRows
@@ -328,7 +316,6 @@ L1:
         Dim sName As String
         Dim sType As String
         Dim sFileName As String
-        Dim sMsg As String
         With fg3
             Dim oFG As New FitsGrid(fg3)
             With oFG
@@ -344,9 +331,7 @@ L1:
                         sFullName = sDir + "\" + sFileName + ".TXT"
                         sName = sFileName + ".TXT"
                     End If
-                    sMsg = ""
                     If FileExists(sFullName) Then
-                        sMsg = ""
                         .Item(I, 2) = "V"
                         .Item(I, 3) = sName
                     Else
@@ -372,12 +357,10 @@ L1:
         Dim sStore As String
         Dim sPCFile As String
         Dim sDate As String
-        Dim vValue As String
         Dim iValue As Integer
         Dim sMsg As String
         Dim sDir As String
         On Error GoTo L1
-        Dim jValue As Integer
         lblMsg.Text = ""
         sDir = txtDir.Text
         If sDir = "" Then
@@ -468,7 +451,6 @@ L1:
         Dim tokens() As String
         Dim col As String
         Dim custno As String
-        Dim custItem As String
         Dim sValue As String
         Dim i As Integer
         Dim iK As Integer
@@ -555,10 +537,8 @@ L1:
         Dim sMsg As String
         Dim sDir As String
         Dim iIndex As Integer
-        Dim sCol As String
         Dim iRow As Integer
         On Error GoTo L1
-        Dim iK As Integer
         lblMsg.Text = ""
         sDir = txtDir.Text
         iValue = 0
@@ -693,17 +673,14 @@ L1:
     End Sub
     Private Function ImportOrder(ByVal pvDir As String, ByVal pvFileName As String, ByRef pvStoreID As String, ByRef pvOrderNo As String) As Boolean
         Dim bReturn As Boolean = False
-        Dim sLine As String
         Dim sFullName As String = ""
         Dim sOrderNo As String = ""
         Dim sMsg As String = ""
         Dim sStoreID As String = ""
         Dim oStreamReader As System.IO.StreamReader
-        Dim I As Integer
         Dim J
         Dim iCount As Integer
         Dim iTableCount As Integer
-        Dim sTitle As String
 
         On Error GoTo L1
         If pvDir = "" Then GoTo L0
@@ -712,7 +689,6 @@ L1:
         sFullName = AddBackslash(pvDir, "\") & pvFileName
         If FileExists(sFullName) = False Then GoTo L0
         sOrderNo = GetFileNameNoExt(pvFileName)
-        Dim sFileType = Mid(sOrderNo, 1, 2)
         sOrderNo = Mid(sOrderNo, 3)
         Dim iPos = InStr(1, sOrderNo, "_", CompareMethod.Text)
         If iPos > 1 Then
@@ -746,11 +722,9 @@ L1:
         oStreamReader = New System.IO.StreamReader(sFullName, System.Text.Encoding.Default)
 
         Dim vTokens
-        Dim bCreateNewTable As Boolean
         Dim bUnknow As Boolean
         bUnknow = False
         Dim sTableName = ""
-        Dim iShift = 0
         Dim sLineItem As String = ""
         Dim UpdColValues As String = ""
         Dim vColName As String = ""
@@ -848,7 +822,6 @@ L1:
         Dim iValue As Integer
         Dim sMsg2 As String
         On Error GoTo L1
-        Dim I As Integer
         Dim iCount As Integer
         Dim oRS As FitsRS
         Dim iKeyin As Integer
@@ -964,7 +937,6 @@ L1:
     Private Function LoadxxParam(pvFileName As String, pvTable As String, ByRef pvRecCount As Integer) As Boolean
         Dim rsTmp As FitsRS
         Dim tokens As String()
-        Dim col As String
         Dim iRowCount As Integer
         Dim sLine As String
         Dim bReturn As Boolean = False
@@ -973,7 +945,6 @@ L1:
         Dim fileLineReader As New System.IO.StreamReader(pvFileName, System.Text.Encoding.Default)
         Dim oRec As New xxPARAM
 
-        Dim i As Integer
         Dim iK As Integer
         sTable = pvTable
         iRowCount = 0
@@ -1024,7 +995,6 @@ L1:
     Public Function LoadRegistryToFG(pFG As C1.Win.C1FlexGrid.Classic.C1FlexGridClassic, pvFileName As String) As Boolean
         '20131216
         On Error GoTo L1
-        Dim sStrArr() As String
         Dim bReturn As Boolean = False
         Dim sMsg As String = ""
         Dim oBuffer As System.IO.StreamReader
@@ -1103,9 +1073,6 @@ L1:
 
     Private Sub fgList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgList.DoubleClick
         Dim sFileName As String
-        Dim sMsg As String = ""
-        Dim sTitle As String = ""
-        Dim bOK As Boolean
         On Error GoTo L1
         sFileName = txtDir.Text + "\" + fgList.get_TextMatrix(fgList.Row, 0)
         OpenTxtFile(sFileName)
@@ -1123,13 +1090,11 @@ L1:
         Dim sStore As String
         Dim sPCFile As String
         Dim sDate As String
-        Dim vValue As String
         Dim iValue As Integer
         Dim sMsg As String
         Dim sDir As String
         Dim vMsg As String
         On Error GoTo L1
-        Dim jValue As Integer
         lblMsg.Text = ""
         sDir = txtDirInvD.Text
         If sDir = "" Then
@@ -1195,11 +1160,6 @@ L1:
 
     Private Sub cmdSelectDir1_Click(sender As Object, e As EventArgs) Handles cmdSelectDir1.Click
         On Error GoTo L1
-        Dim sFilterIndex As Integer
-        Dim sMsg As String = ""
-        Dim sTitle As String = ""
-        Dim bOK As Boolean
-        Dim vButton As Button
         If FolderBrowserDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Dim vDir As String
             vDir = FolderBrowserDialog1.SelectedPath
@@ -1223,9 +1183,6 @@ L1:
 
     Private Sub fgList1_DoubleClick(sender As Object, e As EventArgs) Handles fgList1.DoubleClick
         Dim sFileName As String
-        Dim sMsg As String = ""
-        Dim sTitle As String = ""
-        Dim bOK As Boolean
         On Error GoTo L1
         sFileName = txtDirInvD.Text + "\" + fgList1.get_TextMatrix(fgList1.Row, 0)
         OpenTxtFile(sFileName)
