@@ -354,7 +354,6 @@ L1:
     Private Sub cmdLoadDDfiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadDDfiles.Click
         Dim iRow As Integer
         Dim sFile As String
-        Dim sStore As String
         Dim sPCFile As String
         Dim sDate As String
         Dim iValue As Integer
@@ -392,8 +391,8 @@ L1:
                     End If
 
                     sFile = fgList(iRow, 0)
-                    sStore = Mid(sFile, 3, 8)
-                    sStore = DateAddSep(sStore)
+                    sDate = Mid(sFile, 3, 8)
+                    sDate = DateAddSep(sDate)
 
                     vMsg = sFile + _T("轉入", "")
                     DisplblMsg(lblMsg, vMsg, 0)
@@ -412,7 +411,7 @@ L1:
                                 End If
 
                             Case Else
-                                ClearTxnData(sStore)
+                                ClearTxnData(sDate)
                                 If bmBK3.LoadBK3DDfile(sPCFile, iValue) = False Then
                                     sMsg = _T("轉入失敗", "")
                                 End If
@@ -530,7 +529,6 @@ L1:
 
     Private Sub cmdLoadSelectFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadSelectFile.Click
         Dim sFile As String
-        Dim sStore As String
         Dim sPCFile As String
         Dim sDate As String
         Dim iValue As Integer
@@ -562,8 +560,8 @@ L1:
         DoEvents()
         iRow = fgList.Row
         sFile = fgList.get_TextMatrix(iRow, 0)
-        sStore = Mid(sFile, 3, 8)
-        sStore = DateAddSep(sStore)
+        sDate = Mid(sFile, 3, 8)
+        sDate = DateAddSep(sDate)
 
         vMsg = sFile + _T("轉入", "")
         DisplblMsg(lblMsg, vMsg, 0)
@@ -587,7 +585,7 @@ L1:
                     GoTo L0
                 End If
 
-                ClearTxnData(sStore)
+                ClearTxnData(sDate)
                 If bmBK3.LoadBK3DDfile(sPCFile, iIndex) = False Then
                     sMsg = _T("轉入失敗", "")
                 End If
@@ -722,14 +720,12 @@ L1:
         oStreamReader = New System.IO.StreamReader(sFullName, System.Text.Encoding.Default)
 
         Dim vTokens
-        Dim bUnknow As Boolean
-        bUnknow = False
         Dim sTableName = ""
         Dim sLineItem As String = ""
-        Dim UpdColValues As String = ""
+        Dim vColNames As String = ""
         Dim vColName As String = ""
         Dim vColValue As String = ""
-        Dim iColName As Integer = -1
+        Dim iRNoCol As Integer = -1
         Dim bTableExist As Boolean
         iCount = 0
         Do While oStreamReader.EndOfStream = False
@@ -738,7 +734,7 @@ L1:
             If LeftFS(sLineItem, 8) = "TABLECSV" Then
                 sTableName = Mid(sLineItem, 10)
                 If UCase(sTableName) = "DELETE" Then
-                    bUnknow = True
+                    bReturn = True
                     GoTo L0
                 End If
                 bTableExist = goFC.TableExists(sTableName)
@@ -753,17 +749,17 @@ L1:
                     sMsg = _T("欄位定義行的格式錯誤", "") & ",TableName = " & sTableName
                     GoTo L0
                 End If
-                iColName = -1
+                iRNoCol = -1
                 vTokens = Split(sLineItem, ",")
                 For J = 0 To UBound(vTokens)
                     vColName = UCase(vTokens(J))
                     If vColName = "RNO" Then
-                        iColName = J
+                        iRNoCol = J
                     Else
-                        If J = 0 Or (J = 1 And iColName = 0) Then
-                            UpdColValues = vTokens(J)
+                        If J = 0 Or (J = 1 And iRNoCol = 0) Then
+                            vColNames = vTokens(J)
                         Else
-                            UpdColValues = UpdColValues & "," & vTokens(J)
+                            vColNames = vColNames & "," & vTokens(J)
                         End If
                     End If
                 Next
@@ -774,7 +770,7 @@ L1:
             '20150126
             vTokens = Split(sLineItem, ",")
             For J = 0 To UBound(vTokens)
-                If J = iColName Then Continue For
+                If J = iRNoCol Then Continue For
                 If Len(vTokens(J)) < 1 Then
                     vTokens(J) = "NULL"
                 End If
@@ -782,7 +778,7 @@ L1:
                     vTokens(J) = Replace(vTokens(J), "#", "'")
                 End If
 
-                If J = 0 Or (J = 1 And iColName = 0) Then
+                If J = 0 Or (J = 1 And iRNoCol = 0) Then
                     vColValue = vTokens(J)
                 Else
                     vColValue = vColValue & "," & vTokens(J)
@@ -790,7 +786,7 @@ L1:
             Next
             iTableCount = iTableCount + 1
             vSQL = "INSERT INTO " & sTableName
-            vSQL = vSQL + " ( " & UpdColValues + " ) "
+            vSQL = vSQL + " ( " & vColNames + " ) "
             vSQL = vSQL + " Values ( " & vColValue & " ) "
             goFC.Execute(vSQL, 0)
             If Err.Number <> 0 Then
@@ -801,11 +797,10 @@ L1:
             DoEvents()
         Loop
         bReturn = True
-        bUnknow = True
 L0:
         On Error Resume Next
         oStreamReader.Close()
-        Return bUnknow
+        Return bReturn
 L1:
         ErrorProc("fmBK0011_ImportOrder")
         Resume L0
@@ -1087,7 +1082,6 @@ L1:
     Private Sub cmdLoadInvD_Click(sender As Object, e As EventArgs) Handles cmdLoadInvD.Click
         Dim iRow As Integer
         Dim sFile As String
-        Dim sStore As String
         Dim sPCFile As String
         Dim sDate As String
         Dim iValue As Integer
@@ -1118,8 +1112,8 @@ L1:
                 End If
             End If
             sFile = fgList1.Item(iRow, 0)
-            sStore = Mid(sFile, 5, 8)
-            sStore = DateAddSep(sStore)
+            sDate = Mid(sFile, 5, 8)
+            sDate = DateAddSep(sDate)
 
             vMsg = sFile + _T("轉入", "")
             DisplblMsg(lblMsg, vMsg, 0)
@@ -1128,7 +1122,7 @@ L1:
             sMsg = ""
             If FileExists(sPCFile) = False Then
                 sMsg = _T("檔案不存在", "")
-            ElseIf IsDate(sStore) = False Then
+            ElseIf IsDate(sDate) = False Then
                 sMsg = _T("檔案名稱格式不對", "")
             Else
 
