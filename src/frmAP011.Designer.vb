@@ -33,7 +33,7 @@ Partial Class frmAP011
         Me.lblProgID = New System.Windows.Forms.Label()
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.pnlMain = New System.Windows.Forms.Panel()
-        Me.TabPage = New C1.Win.C1Command.C1DockingTab()
+        Me.tabMain = New C1.Win.C1Command.C1DockingTab()
         Me.pag1 = New C1.Win.C1Command.C1DockingTabPage()
         Me.cmdLoadAppend = New System.Windows.Forms.Button()
         Me.cmdLoadSelectFile = New System.Windows.Forms.Button()
@@ -63,7 +63,7 @@ Partial Class frmAP011
         Me.cmdRestoreTK = New System.Windows.Forms.Button()
         Me.cmdRestoreFits = New System.Windows.Forms.Button()
         Me.cmdViewFile = New System.Windows.Forms.Button()
-        Me.elaSelectFile = New System.Windows.Forms.Button()
+        Me.cmdSelectFile = New System.Windows.Forms.Button()
         Me.txtFile = New System.Windows.Forms.TextBox()
         Me.lblFile = New System.Windows.Forms.Label()
         Me.pag4 = New C1.Win.C1Command.C1DockingTabPage()
@@ -87,8 +87,8 @@ Partial Class frmAP011
         Me.pnlBottom.SuspendLayout()
         Me.pnlTop.SuspendLayout()
         Me.pnlMain.SuspendLayout()
-        CType(Me.TabPage, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.TabPage.SuspendLayout()
+        CType(Me.tabMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tabMain.SuspendLayout()
         Me.pag1.SuspendLayout()
         CType(Me.fgList, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pag2.SuspendLayout()
@@ -201,7 +201,7 @@ Partial Class frmAP011
         'pnlMain
         '
         Me.pnlMain.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.pnlMain.Controls.Add(Me.TabPage)
+        Me.pnlMain.Controls.Add(Me.tabMain)
         Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlMain.Location = New System.Drawing.Point(0, 40)
         Me.pnlMain.Margin = New System.Windows.Forms.Padding(4)
@@ -209,21 +209,21 @@ Partial Class frmAP011
         Me.pnlMain.Size = New System.Drawing.Size(792, 530)
         Me.pnlMain.TabIndex = 3
         '
-        'TabPage
+        'tabMain
         '
-        Me.TabPage.Controls.Add(Me.pag1)
-        Me.TabPage.Controls.Add(Me.pag2)
-        Me.TabPage.Controls.Add(Me.pag3)
-        Me.TabPage.Controls.Add(Me.pag4)
-        Me.TabPage.Controls.Add(Me.pag5)
-        Me.TabPage.Font = New System.Drawing.Font("Tahoma", 13.25!)
-        Me.TabPage.Location = New System.Drawing.Point(2, 2)
-        Me.TabPage.Name = "TabPage"
-        Me.TabPage.Size = New System.Drawing.Size(787, 480)
-        Me.TabPage.TabIndex = 3
-        Me.TabPage.TabsSpacing = 1
-        Me.TabPage.TabStyle = C1.Win.C1Command.TabStyleEnum.Office2007
-        Me.TabPage.VisualStyleBase = C1.Win.C1Command.VisualStyle.Office2010Blue
+        Me.tabMain.Controls.Add(Me.pag1)
+        Me.tabMain.Controls.Add(Me.pag2)
+        Me.tabMain.Controls.Add(Me.pag3)
+        Me.tabMain.Controls.Add(Me.pag4)
+        Me.tabMain.Controls.Add(Me.pag5)
+        Me.tabMain.Font = New System.Drawing.Font("Tahoma", 13.25!)
+        Me.tabMain.Location = New System.Drawing.Point(2, 2)
+        Me.tabMain.Name = "tabMain"
+        Me.tabMain.Size = New System.Drawing.Size(787, 480)
+        Me.tabMain.TabIndex = 3
+        Me.tabMain.TabsSpacing = 1
+        Me.tabMain.TabStyle = C1.Win.C1Command.TabStyleEnum.Office2007
+        Me.tabMain.VisualStyleBase = C1.Win.C1Command.VisualStyle.Office2010Blue
         '
         'pag1
         '
@@ -515,7 +515,7 @@ Partial Class frmAP011
         Me.pag3.Controls.Add(Me.cmdRestoreTK)
         Me.pag3.Controls.Add(Me.cmdRestoreFits)
         Me.pag3.Controls.Add(Me.cmdViewFile)
-        Me.pag3.Controls.Add(Me.elaSelectFile)
+        Me.pag3.Controls.Add(Me.cmdSelectFile)
         Me.pag3.Controls.Add(Me.txtFile)
         Me.pag3.Controls.Add(Me.lblFile)
         Me.pag3.Location = New System.Drawing.Point(1, 34)
@@ -589,16 +589,16 @@ Partial Class frmAP011
         Me.cmdViewFile.Text = "檔案瀏覽"
         Me.cmdViewFile.UseVisualStyleBackColor = False
         '
-        'elaSelectFile
+        'cmdSelectFile
         '
-        Me.elaSelectFile.BackColor = System.Drawing.Color.Gray
-        Me.elaSelectFile.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.elaSelectFile.Location = New System.Drawing.Point(639, 38)
-        Me.elaSelectFile.Name = "elaSelectFile"
-        Me.elaSelectFile.Size = New System.Drawing.Size(50, 32)
-        Me.elaSelectFile.TabIndex = 78
-        Me.elaSelectFile.Text = "..."
-        Me.elaSelectFile.UseVisualStyleBackColor = False
+        Me.cmdSelectFile.BackColor = System.Drawing.Color.Gray
+        Me.cmdSelectFile.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmdSelectFile.Location = New System.Drawing.Point(639, 38)
+        Me.cmdSelectFile.Name = "cmdSelectFile"
+        Me.cmdSelectFile.Size = New System.Drawing.Size(50, 32)
+        Me.cmdSelectFile.TabIndex = 78
+        Me.cmdSelectFile.Text = "..."
+        Me.cmdSelectFile.UseVisualStyleBackColor = False
         '
         'txtFile
         '
@@ -833,8 +833,8 @@ Partial Class frmAP011
         Me.pnlBottom.ResumeLayout(False)
         Me.pnlTop.ResumeLayout(False)
         Me.pnlMain.ResumeLayout(False)
-        CType(Me.TabPage, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.TabPage.ResumeLayout(False)
+        CType(Me.tabMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tabMain.ResumeLayout(False)
         Me.pag1.ResumeLayout(False)
         Me.pag1.PerformLayout()
         CType(Me.fgList, System.ComponentModel.ISupportInitialize).EndInit()
@@ -866,7 +866,7 @@ Partial Class frmAP011
     Friend WithEvents lblProgID As System.Windows.Forms.Label
     Friend WithEvents lblMsg As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents TabPage As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents tabMain As C1.Win.C1Command.C1DockingTab
     Friend WithEvents pag1 As C1.Win.C1Command.C1DockingTabPage
     Friend WithEvents pag2 As C1.Win.C1Command.C1DockingTabPage
     Friend WithEvents cmdLoadAppend As System.Windows.Forms.Button
@@ -892,7 +892,7 @@ Partial Class frmAP011
     Friend WithEvents cmdRestoreTK As System.Windows.Forms.Button
     Friend WithEvents cmdRestoreFits As System.Windows.Forms.Button
     Friend WithEvents cmdViewFile As System.Windows.Forms.Button
-    Friend WithEvents elaSelectFile As System.Windows.Forms.Button
+    Friend WithEvents cmdSelectFile As System.Windows.Forms.Button
     Friend WithEvents txtFile As System.Windows.Forms.TextBox
     Friend WithEvents lblFile As System.Windows.Forms.Label
     Friend WithEvents cmdSelectDir2 As System.Windows.Forms.Button

@@ -68,7 +68,7 @@ Public Class frmAP011
             oFG.AutoSize(0, -1)
         End With
         InitRestoreBK35SD()
-        Me.TabPage.TabPages(2).TabVisible = False
+        Me.pag3.TabVisible = False
         Me.Cursor = Cursors.Default
         DoEvents()
         C1SizerLight1.Enabled = True
@@ -133,7 +133,7 @@ L1:
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         End
     End Sub
-    Private Sub fmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAP011_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -188,7 +188,7 @@ L1:
         ' 在 InitializeComponent() 呼叫之後加入任何初始設定。
         initForm()
     End Sub
-    Private Sub cmdSelectFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectDir.Click, cmdSelectDir2.Click, cmdSelectDir3.Click
+    Private Sub cmdSelectDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectDir.Click, cmdSelectDir2.Click, cmdSelectDir3.Click
         On Error GoTo L1
         Dim vButton As Button
         vButton = TryCast(sender, Button)

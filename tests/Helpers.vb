@@ -68,7 +68,7 @@ Public Module Helpers
     ''' Brings the tab holding the control to the front, as a click on its tab does.
     ''' </summary>
     Public Sub ShowPage(ByVal frm As frmAP011, ByVal pControl As Control)
-        frm.TabPage.SelectedTab = pControl.Parent
+        frm.tabMain.SelectedTab = pControl.Parent
         Application.DoEvents()
     End Sub
 

@@ -30,7 +30,7 @@ Public Class JobTests
         WithForm(
             Sub(frm)
                 Dim sTabs As New List(Of String)
-                For Each oPage As TabPage In DirectCast(frm.TabPage, TabControl).TabPages
+                For Each oPage As TabPage In frm.tabMain.TabPages
                     sTabs.Add(oPage.Text)
                 Next
                 Assert.Equal("交易資料DD檔;還原電子發票InvD檔;還原訂單檔;系統復原", Join(sTabs.ToArray(), ";"))
