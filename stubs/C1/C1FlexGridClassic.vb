@@ -68,7 +68,7 @@ Namespace C1.Win.C1FlexGrid.Classic
 
         Public WriteOnly Property ColAlignment(col As Integer) As AlignmentSettings
             Set(value As AlignmentSettings)
-                MyBase.Cols(col).TextAlign = CType(CInt(value), TextAlignEnum)
+                MyBase.Cols(col).TextAlign = CType(value, TextAlignEnum)
             End Set
         End Property
 

@@ -1,8 +1,8 @@
 ''' <summary>
-''' One test a job of frmAP011, through the program's own start code and form, against the
-''' tests' own databases; then the rules and error paths those jobs rest on.
+''' frmAP011's tasks, through the program's own start code and form, against the tests' own
+''' databases; then the rules and error paths those tasks rest on.
 ''' </summary>
-Public Class JobTests
+Public Class frmAP011Tests
     Private Shared Function DDDir() As String
         Dim sDir As String = NewDir()
         WriteFile(sDir, "DDCD0001.TXT", "CustNo,CustName", "'C001','王小明'", "'C002','O''Brien'")
