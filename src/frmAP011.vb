@@ -216,7 +216,7 @@ L1:
         Resume L0
     End Sub
 
-    Private Overloads Sub ListFileInDir(ByVal psDir As String, ByVal psPattern As String, ByRef pGrid As C1.Win.C1FlexGrid.C1FlexGrid, Optional psException As String = "")
+    Private Sub ListFileInDir(ByVal psDir As String, ByVal psPattern As String, ByVal pGrid As C1.Win.C1FlexGrid.C1FlexGrid, Optional psException As String = "")
         Dim oDir As System.IO.DirectoryInfo
         '20130423
         On Error GoTo L2
